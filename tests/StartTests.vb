@@ -7,7 +7,7 @@ Public Class StartTests
         Dim dir = NewTempDir()
         Dim csv = WriteCsv(dir, "a.csv", "2020/01/02,03:04:05,1")
         Dim ini As New clsCreateIniFile
-        ini.WriteIniSystem_Key("", "", "", csv)
+        Assert.Empty(Run(Sub() ini.WriteIniSystem_Key("", "", "", csv)))
         gFILE_SELECT_FLAG = 0
         gFILE_SELECT_IMAGESAVEDIR = dir
         gOk_CancelFlag = False
@@ -28,8 +28,10 @@ Public Class StartTests
         Assert.Equal({csv, "frm_SetupIdoKeido"}, shown)
         Dim passwd As String = ""
         Dim sys(3) As String
-        ini.ReadIniPasswd_Key(passwd)
-        ini.ReadIniSystem_Key(sys(0), sys(1), sys(2), sys(3))
+        Assert.Empty(Run(Sub()
+                             ini.ReadIniPasswd_Key(passwd)
+                             ini.ReadIniSystem_Key(sys(0), sys(1), sys(2), sys(3))
+                         End Sub))
         Assert.NotEqual("", passwd)
         Assert.Equal(csv, sys(3))
     End Sub

@@ -82,7 +82,7 @@ Public Class frm_FileSelect
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "CSVファイルの読み込み処理", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -194,6 +194,10 @@ Public Class frm_FileSelect
                 ' mode leaves the previous type in place.
                 gFILE_SELECT_TYPE = Check_CSV_FileType(gFILE_SELECT_FILENAME)
                 gCSV_FileType = gFILE_SELECT_TYPE
+                If gCSV_FileType < 0 Then
+                    MessageBox.Show("CSVファイルの書式が違います。", "CSVファイルの読み込み処理", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Exit Sub
+                End If
             End If
 
             If gFILE_SELECT_FLAG = 1 Then

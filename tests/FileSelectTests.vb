@@ -106,8 +106,7 @@ Public Class FileSelectTests
             {1, {"2020/01/02,03:04:05,1"}},
             {2, {",a", ",b", "2020/01/02,03:04:05,1"}},
             {3, {",a", ",b", ",c", "2020/01/02,03:04:05,1"}},
-            {4, {",開始緯度,経度"}},
-            {-1, {"abc,def"}}}
+            {4, {",開始緯度,経度"}}}
         gFILE_SELECT_IMAGESAVEDIR = dir
         gFILE_SELECT_FLAG = 0
         For Each expected In layouts
@@ -123,6 +122,16 @@ Public Class FileSelectTests
             Assert.Equal(expected.Key, gFILE_SELECT_TYPE)
             Assert.Equal(expected.Key, gCSV_FileType)
         Next
+
+        ' An unknown layout is reported and keeps the dialog open.
+        gFILE_SELECT_FILENAME = WriteCsv(dir, "bad.csv", "abc,def")
+        gOk_CancelFlag = False
+        Using frm = ShowFileSelect()
+            Assert.Equal({"CSVファイルの読み込み処理"}, Run(Sub() frm.Button14.PerformClick()))
+            Assert.True(frm.Visible)
+        End Using
+        Assert.False(gOk_CancelFlag)
+        Assert.Equal(-1, gCSV_FileType)
     End Sub
 
     <Fact>

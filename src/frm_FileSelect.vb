@@ -279,13 +279,13 @@ Public Class frm_FileSelect
         Try
             '==================================================
             st = sr.ReadLine
-            linedata = st.Split(CChar(","))
+            linedata = st.Split(","c)
             ' The formatted value is discarded. The probe relies on CDate throwing when field 0 is
             ' not a full date and time, such as "2020/01/02 03:04:05".
             tmp = (String.Format("{0:yyyy/MM/dd HH:mm:ss}", CDate(linedata(0).Trim))).Trim
 
             st = sr.ReadLine
-            linedata = st.Split(CChar(","))
+            linedata = st.Split(","c)
             tmp = linedata(0).Trim
             If tmp.Trim = "初期緯度" Then
                 Check_CSV_FileType = 0
@@ -303,7 +303,7 @@ Public Class frm_FileSelect
         sr = New System.IO.StreamReader(aFileName, System.Text.Encoding.GetEncoding(932))
         Try
             st = sr.ReadLine
-            linedata = st.Split(CChar(","))
+            linedata = st.Split(","c)
             ' Layout 1 keeps the date and the time in separate fields. For example,
             ' "2020/01/02,03:04:05" is joined to "2020/01/02 03:04:05" before conversion.
             tmp = (String.Format("{0:yyyy/MM/dd HH:mm:ss}", CDate(linedata(0).Trim & " " & linedata(1).Trim))).Trim
@@ -320,16 +320,16 @@ Public Class frm_FileSelect
         Try
 
             st = sr.ReadLine
-            linedata = st.Split(CChar(","))
+            linedata = st.Split(","c)
             ' Layout 2 has two lines with an empty first field before the data. A layout 3 file
             ' fails here because its third line is also empty, so this probe must run before the
             ' layout 3 probe.
             If linedata(0).Trim = "" Then
                 st = sr.ReadLine
-                linedata = st.Split(CChar(","))
+                linedata = st.Split(","c)
                 If linedata(0).Trim = "" Then
                     st = sr.ReadLine
-                    linedata = st.Split(CChar(","))
+                    linedata = st.Split(","c)
                     tmp = (String.Format("{0:yyyy/MM/dd HH:mm:ss}", CDate(linedata(0).Trim & " " & linedata(1).Trim))).Trim
                     Check_CSV_FileType = 2
                     sr.Close()
@@ -349,16 +349,16 @@ Public Class frm_FileSelect
         Try
 
             st = sr.ReadLine
-            linedata = st.Split(CChar(","))
+            linedata = st.Split(","c)
             If linedata(0).Trim = "" Then
                 st = sr.ReadLine
-                linedata = st.Split(CChar(","))
+                linedata = st.Split(","c)
                 If linedata(0).Trim = "" Then
                     st = sr.ReadLine
-                    linedata = st.Split(CChar(","))
+                    linedata = st.Split(","c)
                     If linedata(0).Trim = "" Then
                         st = sr.ReadLine
-                        linedata = st.Split(CChar(","))
+                        linedata = st.Split(","c)
                         tmp = (String.Format("{0:yyyy/MM/dd HH:mm:ss}", CDate(linedata(0).Trim & " " & linedata(1).Trim))).Trim
                         Check_CSV_FileType = 3
                         sr.Close()
@@ -379,7 +379,7 @@ Public Class frm_FileSelect
         Try
 
             st = sr.ReadLine
-            linedata = st.Split(CChar(","))
+            linedata = st.Split(","c)
             tmp = linedata(0).Trim
             ' Layout 4 is recognised by its header alone: an empty first field and "開始緯度" in the
             ' second.

@@ -47,7 +47,7 @@ Public Class frm_FileSelect
     '******************************************************************************
     '機能    : イベントプロシージャ(ファイル指定処理)
     '*************************************************************************************************************
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFile.Click
+    Private Sub btnFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFile.Click
 
         Try
 
@@ -91,7 +91,7 @@ Public Class frm_FileSelect
     '******************************************************************************
     '機能    : イベントプロシージャ(フォルダ指定処理)
     '*************************************************************************************************************
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDir.Click
+    Private Sub BtnDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDir.Click
 
         Dim fo As FolderBrowserDialog
 
